@@ -650,7 +650,7 @@ Partial Public Class CommonImpementation
                         ' user's last choice.
                         LastSaveExtension = saveFileDialog1.FilterIndex
 
-                        strFolder = Path.GetDirectoryName(strWork)
+                        strFolder = Path.GetDirectoryName(Path.GetFullPath(strWork))
                         saveFileDialog1.InitialDirectory = strFolder
 
                         ' Images are written next to the batch file and numbered in line order.
@@ -717,7 +717,7 @@ Partial Public Class CommonImpementation
         FileNum = 1
     End Sub
     Private Sub CommonLoad(Optional ByRef SuppressChange As Boolean = True)
-        Me.Text = Application.ProductName & " Version " & Application.ProductVersion.Substring(0, Me.ProductVersion.IndexOf("."))
+        Me.Text = Application.ProductName & " Version " & Application.ProductVersion.Substring(0, Application.ProductVersion.IndexOf("."))
         Me.fixFonts(Me)
 
         Me.SetToolTips(ToolTip1)
@@ -729,7 +729,6 @@ Partial Public Class CommonImpementation
         ' application exits.
         If strCommand <> "" Then
             Me.Visible = False	'toggle form visibilty and size properties 
-            Me.ShowInTaskbar = False
         End If
 
         OnStartUp = False
@@ -754,7 +753,6 @@ Partial Public Class CommonImpementation
         If strCommand <> "" Then
             Try
                 Me.Visible = False
-                Me.ShowInTaskbar = False
                 If strDataType = "CREATEBARCODES" Then
                     CMDAPP = 1
                     Me.Visible = False
@@ -763,7 +761,6 @@ Partial Public Class CommonImpementation
 
                 ElseIf strDataType = "LOADVALUES" Then
                     Me.Visible = False
-                    Me.ShowInTaskbar = False
                     CMDAPP = 1
                     strWork = mySplit(1)
                     LoadXMLFile(strWork)
@@ -882,9 +879,9 @@ Partial Public Class CommonImpementation
                 MsgBox(ex.Message)
             End Try
 
-            ' Application.Exit returns, so the rest of CommonLoad, including the registry load,
-            ' still runs after a command-line job.
-            Application.Exit()
+            ' The exit is queued until the form is made, so the rest of CommonLoad, including the
+            ' registry load, still runs after a command-line job.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
         End If
 
         ToolTip1.AutomaticDelay = 1500
