@@ -9,7 +9,7 @@ Public Class frmAbout
 
     Public Sub New()
         MyBase.New()
-        ' ProductName and ProductVersion come from this program's assembly.
+        ' From this program's assembly; Mono's Control.ProductVersion gives 1.0.0.0 for any.
         Me.Text = "About " & Me.ProductName
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
@@ -18,7 +18,7 @@ Public Class frmAbout
         Me.StartPosition = FormStartPosition.CenterParent
         Me.ClientSize = New Size(320, 100)
         lblProduct.SetBounds(12, 12, 296, 40)
-        lblProduct.Text = Me.ProductName & vbCrLf & "Version " & Me.ProductVersion
+        lblProduct.Text = Me.ProductName & vbCrLf & "Version " & FileVersionInfo.GetVersionInfo(GetType(frmAbout).Assembly.Location).ProductVersion
         btnOK.SetBounds(120, 62, 80, 26)
         btnOK.Text = "OK"
         btnOK.DialogResult = DialogResult.OK

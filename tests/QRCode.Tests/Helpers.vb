@@ -91,6 +91,17 @@ Module Answers
                   End Function)
     End Sub
 
+    ''' <summary>Reads the next message box's text into <paramref name="shown"/> and closes it.</summary>
+    Public Sub AnswerMessageBox(ByVal shown As List(Of String))
+        WhenShown(Function(f)
+                      Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                      If text Is Nothing Then Return False
+                      shown.Add(f.Text & ": " & CStr(text.GetValue(f)))
+                      f.Close()
+                      Return True
+                  End Function)
+    End Sub
+
     ''' <summary>A colour dialog whose user picks <see cref="Chosen"/>.</summary>
     Public Class ColourPicked
         Inherits ColorDialog
@@ -140,5 +151,26 @@ Module ClipboardOffer
             Threading.Thread.Sleep(20)
         Loop
         Return output.Result
+    End Function
+End Module
+
+''' <summary>A stand-in for the desktop's opener (xdg-open), first on the PATH: it writes down what it
+''' is asked to open.</summary>
+Module Opener
+    Public Function FakeOpener() As String
+        Dim folder As String = NewFolder()
+        Dim script As String = Path.Combine(folder, "xdg-open")
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & folder & "/opened""" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return Path.Combine(folder, "opened")
+    End Function
+
+    Public Function WaitForLines(ByVal file As String, ByVal count As Integer) As String()
+        For i As Integer = 1 To 50
+            If IO.File.Exists(file) AndAlso IO.File.ReadAllLines(file).Length >= count Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return If(IO.File.Exists(file), IO.File.ReadAllLines(file), {})
     End Function
 End Module

@@ -217,3 +217,142 @@ Public Class WindowTests
         End Using
     End Sub
 End Class
+
+''' <summary>The window's jobs that go through a file, a printer, another program or the registry.</summary>
+Public Class WindowFileTests
+    <Fact>
+    Public Sub PrintImage_PrinterChosenInDialog_PageHoldsTitleAndBarcode()
+        Dim output As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(output)
+        Dim before() As String = Directory.GetFiles(output)
+        Using form As QRCodeSpecific = OpenWindow()
+            form.txtDataToEncode.Text = "Printed"
+            Dim listed As New List(Of String)
+            WhenShown(Function(f)
+                          Dim dialog As frmPrintersDialog = TryCast(f, frmPrintersDialog)
+                          If dialog Is Nothing Then Return False
+                          listed.Add(dialog.cboPrinter.Text)
+                          dialog.btnOK.PerformClick()
+                          Return True
+                      End Function)
+            form.btnPrintImage.PerformClick()
+            Assert.Equal("PDF", listed.Single())
+        End Using
+        Dim pdf As String = Nothing
+        For i As Integer = 1 To 150
+            pdf = Directory.GetFiles(output, "*.pdf").Except(before).FirstOrDefault()
+            If pdf IsNot Nothing AndAlso New FileInfo(pdf).Length > 0 Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Threading.Thread.Sleep(500)
+        Dim page As String = Path.Combine(NewFolder(), "page")
+        Process.Start(New ProcessStartInfo("pdftoppm", "-r 150 -png -singlefile """ & pdf & """ """ & page & """") With {.UseShellExecute = False}).WaitForExit()
+        Assert.Equal("Printed", DecodeFile(page & ".png"))
+    End Sub
+End Class
+
+Public Class WindowMoreTests
+    <Fact>
+    Public Sub GeneratorValues_SavedAndLoadedThroughFileDialogs()
+        Dim file As String = Path.Combine(NewFolder(), "values.xml")
+        Using form As QRCodeSpecific = OpenWindow()
+            form.mnuSetToMetric.PerformClick()
+            form.txtDataToEncode.Text = "Kept in XML"
+            form.cboRotation.SelectedItem = "180 Degrees"
+            form.txtLeftMargin.Text = "0.7"
+            form.txtUpperCaption.Text = "Above"
+            AnswerFileDialog(file)
+            form.mnuSaveXMLFile.PerformClick()
+            Assert.Contains("<DataToEncode>Kept in XML</DataToEncode>", IO.File.ReadAllText(file))
+        End Using
+        Using form As QRCodeSpecific = OpenWindow()
+            form.mnuSetToMetric.PerformClick()
+            AnswerFileDialog(file)
+            form.mnuLoadXMLValues.PerformClick()
+            Assert.Equal("Kept in XML", form.txtDataToEncode.Text)
+            Assert.Equal("180 Degrees", form.cboRotation.Text)
+            Assert.Equal(0.7F, form.Barcode.LeftMarginCM)
+            Assert.Equal("Above", form.Barcode.CaptionAbove)
+            Assert.Equal("Kept in XML", Decode(form.PicBox.Image))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CreateMultipleBarcodes_ListChosenInDialog_ImagesBesideIt()
+        Dim folder As String = NewFolder()
+        File.WriteAllLines(Path.Combine(folder, "list.txt"), {"First", "IMAGE:PNG", "Second"})
+        Using form As QRCodeSpecific = OpenWindow()
+            AnswerFileDialog(Path.Combine(folder, "list.txt"))
+            form.mnuCreateMultipleBarcodes.PerformClick()
+            Dim dpi As String = form.txtImageDPI.Text
+            Assert.Equal("First", DecodeFile(Path.Combine(folder, "1-First-" & dpi & "DPI.gif")))
+            Assert.Equal("Second", DecodeFile(Path.Combine(folder, "2-Second-" & dpi & "DPI.png")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Help_ButtonAndMenu_OpenTheHelpFileBesideTheProgram()
+        Dim opened As String = FakeOpener()
+        Using form As QRCodeSpecific = OpenWindow()
+            form.btnHelp.PerformClick()
+            form.mnuHelpFile.PerformClick()
+        End Using
+        Dim help As String = Path.Combine(Path.GetDirectoryName(GetType(QRCodeSpecific).Assembly.Location), "Help.html")
+        Assert.Equal({help, help}, WaitForLines(opened, 2))
+        Assert.Contains("CREATEBARCODES+list.txt", File.ReadAllText(help))
+    End Sub
+
+    <Fact>
+    Public Sub OnlineTutorialAndOrderLink_AddressShownWhenNothingOpensIt()
+        Dim shown As New List(Of String)
+        Using form As QRCodeSpecific = OpenWindow()
+            AnswerMessageBox(shown)
+            form.mnuOnlineTutorial.PerformClick()
+            AnswerMessageBox(shown)
+            GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.DemoLinkLabel, {New LinkLabelLinkClickedEventArgs(form.DemoLinkLabel.Links(0))})
+        End Using
+        Assert.Equal(2, shown.Count)
+        Assert.Contains("Please open http://www.barcodevendor.example/generator/qr-code.html#Tutorial", shown(0))
+        Assert.Equal("How to order: Please visit http://www.barcode-vendor.example/generator/#ORDER to place your order", shown(1))
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsProductAndVersion_ClosedByOk()
+        Dim shown As New List(Of String)
+        Using form As QRCodeSpecific = OpenWindow()
+            WhenShown(Function(f)
+                          Dim about As frmAbout = TryCast(f, frmAbout)
+                          If about Is Nothing Then Return False
+                          shown.Add(about.lblProduct.Text)
+                          about.btnOK.PerformClick()
+                          Return True
+                      End Function)
+            form.mnuAbout.PerformClick()
+        End Using
+        Assert.Equal("Northwind QR-Code Image Generator" & vbCrLf & "Version 2020.0.0", shown.Single())
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheWindow_StoresSettingsForTheNextStart()
+        Using form As QRCodeSpecific = OpenWindow()
+            form.txtDataToEncode.Text = "Next time"
+            form.cboRotation.SelectedItem = "270 Degrees"
+            form.Close()
+        End Using
+        Using form As QRCodeSpecific = OpenWindow(keepSettings:=True)
+            Assert.Equal("Next time", form.txtDataToEncode.Text)
+            Assert.Equal("270 Degrees", form.cboRotation.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FileExit_StoresSettingsForTheNextStart()
+        Using form As QRCodeSpecific = OpenWindow()
+            form.txtDataToEncode.Text = "After exit"
+            form.mnuExit.PerformClick()
+        End Using
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(SettingsKey)
+            Assert.Equal("After exit", key.GetValue("DataToEncode"))
+        End Using
+    End Sub
+End Class
