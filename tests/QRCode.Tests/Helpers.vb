@@ -80,11 +80,17 @@ Module Answers
     ''' <summary>In the next file dialog: picks the type (1-based; 0 keeps it), types the name and
     ''' clicks Save or Open. The name first seen in the dialog goes to <paramref name="suggested"/>.</summary>
     Public Sub AnswerFileDialog(ByVal path As String, Optional ByVal filterIndex As Integer = 0, Optional ByVal suggested As List(Of String) = Nothing)
+        Dim typePicked As Boolean = False
         WhenShown(Function(f)
                       Dim combos() As ComboBox = f.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).ToArray()
                       If combos.Length <> 2 Then Return False
-                      If suggested IsNot Nothing Then suggested.Add(combos(1).Text)
-                      If filterIndex > 0 Then combos(0).SelectedIndex = filterIndex - 1
+                      If Not typePicked Then
+                          ' The type first; the list it refreshes makes thumbnails, so Save waits a tick.
+                          If suggested IsNot Nothing Then suggested.Add(combos(1).Text)
+                          If filterIndex > 0 Then combos(0).SelectedIndex = filterIndex - 1
+                          typePicked = True
+                          Return False
+                      End If
                       combos(1).Text = path
                       f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
                       Return True
