@@ -126,7 +126,9 @@ Public Class WindowTests
             Dim picture As Bitmap = form.Barcode.BMPPicture
             Assert.Equal(200.0F, picture.HorizontalResolution)
             Assert.Equal(Color.FromArgb(255, 255, 255, 200), picture.GetPixel(0, 0))
-            Assert.Equal("Ninety_Degrees", form.Barcode.RotationAngle.ToString())
+            ' Turned clockwise: the symbol's top-left finder stands right of its bottom-left one.
+            Dim finders() As ZXing.ResultPoint = New ZXing.BarcodeReader().Decode(picture).ResultPoints
+            Assert.True(finders(1).X - finders(0).X > picture.Width / 3)
             Assert.Equal("Colours", Decode(form.PicBox.Image))
         End Using
     End Sub
@@ -192,8 +194,9 @@ Public Class WindowTests
             Next
             Dim png As String = Directory.GetFiles(folder, "image4*").Single()
             Assert.Equal("Saved", DecodeFile(png))
+            ' Version 1 is 21 modules, with a margin either side, at 150 DPI.
             Using image As Image = Image.FromFile(png)
-                Assert.Equal(form.Barcode.BMPPicture.Width * 150 \ 150, image.Width)
+                Assert.Equal(CInt((21 * form.Barcode.XDimensionCM + 2 * form.Barcode.LeftMarginCM) * 150 / 2.54), image.Width)
             End Using
         End Using
     End Sub
