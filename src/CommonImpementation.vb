@@ -1457,11 +1457,11 @@ Partial Public Class CommonImpementation
         End If
         txtBottomSpace.Text = sKey
 
-        sKey = regKey.GetValue("CaptionTopAlignment", Barcode.CaptionTopAlignment.ToString())
+        sKey = regKey.GetValue("CaptionTopAlignment", Barcode.CaptionTopAlignment.ToString().Replace("Near", "Left").Replace("Far", "Right"))
         i = cboUpperAlignment.FindString(sKey)
         cboUpperAlignment.SelectedIndex = i
 
-        sKey = regKey.GetValue("CaptionBottomAlignment", Barcode.CaptionBottomAlignment.ToString())
+        sKey = regKey.GetValue("CaptionBottomAlignment", Barcode.CaptionBottomAlignment.ToString().Replace("Near", "Left").Replace("Far", "Right"))
         i = cboBottomAlignment.FindString(sKey)
         cboBottomAlignment.SelectedIndex = i
 

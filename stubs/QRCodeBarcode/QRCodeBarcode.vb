@@ -3,8 +3,8 @@
 ' calls. The QRCoder package encodes the symbol (it picks the mode and the mask, so EncodingMode
 ' and BestMask are only kept as set); this class lays the image out in centimetres, draws it and
 ' writes its files. The licence stand-in always refuses, so IsDemo is always True.
-' The metafile (IndependentEMF, EMF and WMF files) holds the background and the modules as
-' polygons, the records that libgdiplus plays; the captions are left out of it.
+' The metafile (IndependentEMF, EMF and WMF files) holds the background, the modules and the
+' captions' pixels as polygons, the records that libgdiplus plays.
 Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -244,19 +244,39 @@ Namespace IDAutomation.Windows.Forms.QRCodeBarcode
             belowTop = symbolTop + n * x + CaptionBottomSpace
             Dim bottom As Single = If(CaptionBelow <> "", belowTop + CaptionHeightCM(CaptionFontBelow), symbolTop + n * x)
             size = New SizeF(2 * LeftMarginCM + n * x, bottom + TopMarginCM)
+            Return Runs(n, n, Function(r, c) m(r + 4)(c + 4), LeftMarginCM, symbolTop, x)
+        End Function
+
+        ''' <summary>A rectangle for each run of dark cells in a row of a grid of cells of the
+        ''' given size, whose top left corner is at (left, top).</summary>
+        Private Shared Function Runs(ByVal rows As Integer, ByVal columns As Integer, ByVal dark As Func(Of Integer, Integer, Boolean), ByVal left As Single, ByVal top As Single, ByVal cell As Single) As List(Of RectangleF)
             Dim rects As New List(Of RectangleF)
-            For r As Integer = 0 To n - 1
+            For r As Integer = 0 To rows - 1
                 Dim c As Integer = 0
-                Do While c < n
+                Do While c < columns
                     Dim start As Integer = c
-                    Do While c < n AndAlso m(r + 4)(c + 4)
+                    Do While c < columns AndAlso dark(r, c)
                         c += 1
                     Loop
-                    If c > start Then rects.Add(New RectangleF(LeftMarginCM + start * x, symbolTop + r * x, (c - start) * x, x))
+                    If c > start Then rects.Add(New RectangleF(left + start * cell, top + r * cell, (c - start) * cell, cell))
                     c += 1
                 Loop
             Next
             Return rects
+        End Function
+
+        ''' <summary>The caption's pixels when it is drawn alone, 200 to the centimetre, across
+        ''' the image's width with its top at top (both in centimetres).</summary>
+        Private Shared Function CaptionRuns(ByVal text As String, ByVal font As Font, ByVal alignment As StringAlignment, ByVal top As Single, ByVal width As Single) As List(Of RectangleF)
+            Const p As Single = 200
+            If text = "" Then Return New List(Of RectangleF)
+            Using bmp As New Bitmap(Math.Max(1, CInt(width * p)), CInt(CaptionHeightCM(font) * p) + 1)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    g.Clear(Color.White)
+                    DrawCaption(g, text, font, Color.Black, alignment, 0, p * 2.54F)
+                End Using
+                Return Runs(bmp.Height, bmp.Width, Function(y, x) bmp.GetPixel(x, y).GetBrightness() < 0.5, 0, top, 1 / p)
+            End Using
         End Function
 
         Private Shared Function Scaled(ByVal r As RectangleF, ByVal s As Single) As Rectangle
@@ -264,22 +284,27 @@ Namespace IDAutomation.Windows.Forms.QRCodeBarcode
         End Function
 
         ''' <summary>The layout scaled by s units per centimetre and turned by RotationAngle
-        ''' (clockwise): the image's bounds first, then the modules.</summary>
-        Private Function Shapes(ByVal s As Single) As List(Of Rectangle)
+        ''' (clockwise), in groups of one colour each: the image's bounds in BackColor, the
+        ''' modules in ForeColor, then the upper and the lower caption in their colours.</summary>
+        Private Function Shapes(ByVal s As Single, ByRef colours() As Color) As List(Of List(Of Rectangle))
             Dim size As SizeF, aboveTop, belowTop As Single
-            Dim result As New List(Of Rectangle)
-            For Each r As RectangleF In Arrange(size, aboveTop, belowTop)
-                result.Add(Scaled(r, s))
-            Next
-            result.Insert(0, Scaled(New RectangleF(PointF.Empty, size), s))
-            Dim w As Integer = result(0).Width, h As Integer = result(0).Height
-            For i As Integer = 0 To result.Count - 1
-                Dim r As Rectangle = result(i)
-                Select Case RotationAngle
-                    Case RotationAngles.Ninety_Degrees : result(i) = Rectangle.FromLTRB(h - r.Bottom, r.Left, h - r.Top, r.Right)
-                    Case RotationAngles.One_Hundred_Eighty_Degrees : result(i) = Rectangle.FromLTRB(w - r.Right, h - r.Bottom, w - r.Left, h - r.Top)
-                    Case RotationAngles.Two_Hundred_Seventy_Degrees : result(i) = Rectangle.FromLTRB(r.Top, w - r.Right, r.Bottom, w - r.Left)
-                End Select
+            Dim modules As List(Of RectangleF) = Arrange(size, aboveTop, belowTop)
+            Dim bounds As New RectangleF(PointF.Empty, size)
+            Dim w As Integer = Scaled(bounds, s).Width, h As Integer = Scaled(bounds, s).Height
+            colours = {BackColor, ForeColor, CaptionTopColor, CaptionBottomColor}
+            Dim result As New List(Of List(Of Rectangle))
+            For Each group As List(Of RectangleF) In {New List(Of RectangleF) From {bounds}, modules,
+                    CaptionRuns(CaptionAbove, CaptionFontAbove, CaptionTopAlignment, aboveTop, size.Width),
+                    CaptionRuns(CaptionBelow, CaptionFontBelow, CaptionBottomAlignment, belowTop, size.Width)}
+                result.Add(group.ConvertAll(Function(f)
+                                                Dim r As Rectangle = Scaled(f, s)
+                                                Select Case RotationAngle
+                                                    Case RotationAngles.Ninety_Degrees : Return Rectangle.FromLTRB(h - r.Bottom, r.Left, h - r.Top, r.Right)
+                                                    Case RotationAngles.One_Hundred_Eighty_Degrees : Return Rectangle.FromLTRB(w - r.Right, h - r.Bottom, w - r.Left, h - r.Top)
+                                                    Case RotationAngles.Two_Hundred_Seventy_Degrees : Return Rectangle.FromLTRB(r.Top, w - r.Right, r.Bottom, w - r.Left)
+                                                End Select
+                                                Return r
+                                            End Function))
             Next
             Return result
         End Function
@@ -319,12 +344,12 @@ Namespace IDAutomation.Windows.Forms.QRCodeBarcode
         End Function
 
         ''' <summary>An enhanced metafile drawn in units of 0.01 mm, which a world transform scales to
-        ''' a 96 DPI reference device: a background polygon in BackColor and the modules as one
-        ''' polypolygon in ForeColor, with a null pen.</summary>
+        ''' a 96 DPI reference device: a background polygon in BackColor, then the modules and
+        ''' each caption as a polypolygon in its colour, with a null pen.</summary>
         Private Function EmfBytes() As Byte()
-            Dim shapes As List(Of Rectangle) = Me.Shapes(1000)
-            Dim modules As List(Of Rectangle) = shapes.GetRange(1, shapes.Count - 1)
-            Dim whole As Rectangle = shapes(0)
+            Dim colours() As Color = Nothing
+            Dim shapes As List(Of List(Of Rectangle)) = Me.Shapes(1000, colours)
+            Dim whole As Rectangle = shapes(0)(0)
             Dim k As Single = 96 / 2540.0F
             Dim body As New MemoryStream(), w As New BinaryWriter(body)
             Ints(w, 36, 36)
@@ -334,18 +359,24 @@ Namespace IDAutomation.Windows.Forms.QRCodeBarcode
             Ints(w, 2, 38, 28, 1, 5, 0, 0, 0, 37, 12, 1)
             Ints(w, 39, 24, 2, 0, ColorRef(BackColor), 0, 37, 12, 2)
             Ints(w, 3, 60, 0, 0, whole.Right, whole.Bottom, 4)
-            WritePoints(w, shapes.GetRange(0, 1), AddressOf Ints)
-            Ints(w, 39, 24, 3, 0, ColorRef(ForeColor), 0, 37, 12, 3)
-            Ints(w, 8, 32 + 36 * modules.Count, 0, 0, whole.Right, whole.Bottom, modules.Count, 4 * modules.Count)
-            For Each r As Rectangle In modules
-                Ints(w, 4)
+            WritePoints(w, shapes(0), AddressOf Ints)
+            Dim records As Integer = 8
+            For i As Integer = 1 To shapes.Count - 1
+                Dim group As List(Of Rectangle) = shapes(i)
+                If group.Count = 0 Then Continue For
+                records += 3
+                Ints(w, 39, 24, i + 2, 0, ColorRef(colours(i)), 0, 37, 12, i + 2)
+                Ints(w, 8, 32 + 36 * group.Count, 0, 0, whole.Right, whole.Bottom, group.Count, 4 * group.Count)
+                For Each r As Rectangle In group
+                    Ints(w, 4)
+                Next
+                WritePoints(w, group, AddressOf Ints)
             Next
-            WritePoints(w, modules, AddressOf Ints)
             Ints(w, 14, 20, 0, 16, 20)
             Dim file As New MemoryStream(), h As New BinaryWriter(file)
             Dim right As Integer = CInt(whole.Right * k) - 1, bottom As Integer = CInt(whole.Bottom * k) - 1
-            Ints(h, 1, 88, 0, 0, right, bottom, 0, 0, whole.Right - 1, whole.Bottom - 1, &H464D4520, &H10000, 88 + CInt(body.Length), 11)
-            Words(h, 4, 0)
+            Ints(h, 1, 88, 0, 0, right, bottom, 0, 0, whole.Right - 1, whole.Bottom - 1, &H464D4520, &H10000, 88 + CInt(body.Length), records)
+            Words(h, shapes.Count + 2, 0)
             Ints(h, 0, 0, 0, 794, 1123, 210, 297)
             h.Write(body.ToArray())
             Return file.ToArray()
@@ -372,32 +403,39 @@ Namespace IDAutomation.Windows.Forms.QRCodeBarcode
 
         ''' <summary>The same drawing as a placeable Windows metafile, in units of 0.01 mm.</summary>
         Private Sub WriteWmf(ByVal stream As Stream)
-            Dim shapes As List(Of Rectangle) = Me.Shapes(1000)
-            Dim modules As List(Of Rectangle) = shapes.GetRange(1, shapes.Count - 1)
-            Dim size As Integer = 4 + 9 * modules.Count
+            Dim colours() As Color = Nothing
+            Dim shapes As List(Of List(Of Rectangle)) = Me.Shapes(1000, colours)
+            Dim whole As Rectangle = shapes(0)(0)
+            Dim largest As Integer = 12
             Dim body As New MemoryStream(), w As New BinaryWriter(body)
-            Words(w, 5, 0, &H20B, 0, 0, 5, 0, &H20C, shapes(0).Height, shapes(0).Width)
+            Words(w, 5, 0, &H20B, 0, 0, 5, 0, &H20C, whole.Height, whole.Width)
             Words(w, 8, 0, &H2FA, 5, 0, 0, 0, 0, 4, 0, &H12D, 0)
-            For Each c As Color In {BackColor, ForeColor}
+            For Each c As Color In colours
                 Words(w, 7, 0, &H2FC, 0, ColorRef(c), ColorRef(c) >> 16, 0)
             Next
             Words(w, 4, 0, &H12D, 1, 12, 0, &H324, 4)
-            WritePoints(w, shapes.GetRange(0, 1), AddressOf Words)
-            Words(w, 4, 0, &H12D, 2, size, size >> 16, &H538, modules.Count)
-            For Each r As Rectangle In modules
-                Words(w, 4)
+            WritePoints(w, shapes(0), AddressOf Words)
+            For i As Integer = 1 To shapes.Count - 1
+                Dim group As List(Of Rectangle) = shapes(i)
+                If group.Count = 0 Then Continue For
+                Dim size As Integer = 4 + 9 * group.Count
+                largest = Math.Max(largest, size)
+                Words(w, 4, 0, &H12D, i + 1, size, size >> 16, &H538, group.Count)
+                For Each r As Rectangle In group
+                    Words(w, 4)
+                Next
+                WritePoints(w, group, AddressOf Words)
             Next
-            WritePoints(w, modules, AddressOf Words)
             Words(w, 3, 0, 0)
             Dim h As New BinaryWriter(stream)
-            Dim placeable() As Integer = {&HCDD7, &H9AC6, 0, 0, 0, shapes(0).Width, shapes(0).Height, 2540, 0, 0}
+            Dim placeable() As Integer = {&HCDD7, &H9AC6, 0, 0, 0, whole.Width, whole.Height, 2540, 0, 0}
             Dim checksum As Integer = 0
             For Each v As Integer In placeable
                 checksum = checksum Xor v
             Next
             Words(h, placeable)
             Dim total As Integer = 9 + CInt(body.Length \ 2)
-            Words(h, checksum, 1, 9, &H300, total, total >> 16, 3, Math.Max(size, 12), 0, 0)
+            Words(h, checksum, 1, 9, &H300, total, total >> 16, colours.Length + 1, largest, largest >> 16, 0)
             h.Write(body.ToArray())
             h.Flush()
         End Sub

@@ -11,12 +11,13 @@ Public Class CommandLineTests
         End Using
     End Function
 
-    ''' <summary>Settings saved by the window: 200 DPI, turned 90 degrees.</summary>
+    ''' <summary>Settings saved by the window: 200 DPI, turned 90 degrees, the lower caption on the right.</summary>
     Private Shared Function SavedSettings(ByVal folder As String) As String
         Dim file As String = Path.Combine(folder, "settings.xml")
         Using form As QRCodeSpecific = OpenWindow()
             form.txtImageDPI.Text = "200"
             form.cboRotation.SelectedItem = "90 Degrees"
+            form.cboBottomAlignment.SelectedItem = "Right"
             AnswerFileDialog(file)
             form.mnuSaveXMLFile.PerformClick()
         End Using

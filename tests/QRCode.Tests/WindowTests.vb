@@ -158,6 +158,21 @@ Public Class WindowTests
                 Next
             Next
             Assert.InRange(leftmost, 0, picture.Width \ 4)
+            ' The preview, a metafile, shows it above the symbol too.
+            Dim preview As New Bitmap(form.PicBox.Image.Width, form.PicBox.Image.Height)
+            Using g As Graphics = Graphics.FromImage(preview)
+                g.Clear(Color.White)
+                g.DrawImage(form.PicBox.Image, 0, 0, preview.Width, preview.Height)
+            End Using
+            Dim firstRed As Integer = -1, firstDark As Integer = -1
+            For y As Integer = 0 To preview.Height - 1
+                For x As Integer = 0 To preview.Width - 1
+                    Dim c As Color = preview.GetPixel(x, y)
+                    If firstRed < 0 AndAlso c.R > 150 AndAlso c.G < 100 Then firstRed = y
+                    If firstDark < 0 AndAlso c.GetBrightness() < 0.2 Then firstDark = y
+                Next
+            Next
+            Assert.InRange(firstRed, 0, firstDark - 1)
         End Using
     End Sub
 
