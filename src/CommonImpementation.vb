@@ -292,6 +292,7 @@ Partial Public Class CommonImpementation
                     prndoc.PrinterSettings.PrinterName = PrinterToUse
                 End If
                 prndoc.DocumentName = "IDAutomation.com Image Generator Printout"
+                RemoveHandler prndoc.PrintPage, AddressOf PrintDocumentOnPrintPage
                 AddHandler prndoc.PrintPage, AddressOf PrintDocumentOnPrintPage
                 prndoc.Print()
 
@@ -710,7 +711,10 @@ Partial Public Class CommonImpementation
                 objReader.Close()
 
 
-            Catch
+            Catch ex As Exception
+                ' A failed read or save stops the batch, and the error is shown.
+                If objReader IsNot Nothing Then objReader.Close()
+                MessageBox.Show("An error occured while trying to create the images.  " & ex.Message)
             End Try
         End If
 
@@ -1257,7 +1261,8 @@ Partial Public Class CommonImpementation
         regKey = Registry.CurrentUser.OpenSubKey("Software", True)
         ' The key is created if missing, so the writable open that follows finds it. CreateSubKey
         ' also succeeds when the key already exists.
-        regKey.CreateSubKey(PartialSubKey)
+        regKey.CreateSubKey(PartialSubKey).Close()
+        regKey.Close()
 
         regKey = Registry.CurrentUser.OpenSubKey(CompleteSubKey, True)
 
@@ -1398,7 +1403,7 @@ Partial Public Class CommonImpementation
         sKey = regKey.GetValue("ImageResolution", Barcode.ResolutionCustomDPI.ToString())
         Me.txtImageDPI.Text = sKey
         Barcode.Resolution = QRCodeBarcode.Resolutions.CustomDPI
-        Barcode.ResolutionCustomDPI = CSng(sKey)
+        Barcode.ResolutionCustomDPI = CType(Val(sKey), Single)
 
         ' The registry holds the enum member name, which is mapped here to the combo's display
         ' text.
@@ -1563,7 +1568,8 @@ Partial Public Class CommonImpementation
         Dim regKey As RegistryKey
 
         regKey = Registry.CurrentUser.OpenSubKey("Software", True)
-        regKey.CreateSubKey(PartialSubKey)
+        regKey.CreateSubKey(PartialSubKey).Close()
+        regKey.Close()
 
         regKey = Registry.CurrentUser.OpenSubKey(CompleteSubKey, True)
         regKey.SetValue("DataToEncode", Barcode.DataToEncode)

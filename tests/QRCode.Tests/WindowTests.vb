@@ -305,6 +305,14 @@ Public Class WindowMoreTests
             Dim dpi As String = form.txtImageDPI.Text
             Assert.Equal("First", DecodeFile(Path.Combine(folder, "1-First-" & dpi & "DPI.gif")))
             Assert.Equal("Second", DecodeFile(Path.Combine(folder, "2-Second-" & dpi & "DPI.png")))
+            ' A save that fails (a folder holds the image's name) stops the batch with a message.
+            Dim shown As New List(Of String)
+            File.Delete(Path.Combine(folder, "1-First-" & dpi & "DPI.gif"))
+            Directory.CreateDirectory(Path.Combine(folder, "1-First-" & dpi & "DPI.gif"))
+            AnswerFileDialog(Path.Combine(folder, "list.txt"))
+            AnswerMessageBox(shown)
+            form.mnuCreateMultipleBarcodes.PerformClick()
+            Assert.Contains("An error occured while trying to create the images.", shown.Single())
         End Using
     End Sub
 
@@ -355,9 +363,11 @@ Public Class WindowMoreTests
         Using form As QRCodeSpecific = OpenWindow()
             form.txtDataToEncode.Text = "Next time"
             form.cboRotation.SelectedItem = "270 Degrees"
+            form.txtImageDPI.Text = ""
             form.Close()
         End Using
         Using form As QRCodeSpecific = OpenWindow(keepSettings:=True)
+            Assert.Equal("", form.txtImageDPI.Text)
             Assert.Equal("Next time", form.txtDataToEncode.Text)
             Assert.Equal("270 Degrees", form.cboRotation.Text)
         End Using
