@@ -129,8 +129,7 @@ Partial Public Class CommonImpementation
         If optIndMF.Checked = True Then
             ' The metafile option copies the EMF, and the bitmap option copies the bitmap at the
             ' current DPI.
-            Dim Imaging As System.Drawing.Imaging.Metafile = CType(Barcode.IndependentEMF.Clone, System.Drawing.Imaging.Metafile)
-            ClipboardHelperFunctions.PutEnhMetafileOnClipboard(Me.Handle, Imaging)
+            ClipboardHelperFunctions.PutEnhMetafileOnClipboard(Me.Handle, CType(Barcode.IndependentEMF.Clone, System.Drawing.Imaging.Metafile))
             PicBox.Invalidate()
             PicBox.Image = CType(Me.getImage, System.Drawing.Image)
         ElseIf optBitmap.Checked = True Then
@@ -249,7 +248,7 @@ Partial Public Class CommonImpementation
         PicBox.Image = CType(Me.getImage, System.Drawing.Image)
     End Sub
 
-    Private Sub cmdLowerCaptionFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetBottomCaptionFont.Click
+    Private Sub cmdSetBottomCaptionFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetBottomCaptionFont.Click
         FontDialog1.Font = Barcode.CaptionFontBelow
         FontDialog1.ShowDialog()
         Barcode.CaptionFontBelow = FontDialog1.Font()
@@ -580,7 +579,7 @@ Partial Public Class CommonImpementation
         Dim strLine As String
         Dim strLine2 As String
         Dim blnFound As Boolean
-        Dim EncoderVersion As String
+        Dim ImageType As String
         Dim ImageExtension As String
         Dim ImageFormat As System.Drawing.Imaging.ImageFormat
         Dim blnCurrentImage As Boolean
@@ -620,7 +619,7 @@ Partial Public Class CommonImpementation
                 objReader = New StreamReader(strWork, System.Text.Encoding.GetEncoding(28591))
                 blnFound = True
                 ' Until the first IMAGE: line, images are saved as GIF.
-                EncoderVersion = "GIF"
+                ImageType = "GIF"
                 ImageExtension = ".gif"
                 ImageFormat = Drawing.Imaging.ImageFormat.Gif
                 blnCurrentImage = True
@@ -645,7 +644,7 @@ Partial Public Class CommonImpementation
 
                     If blnFound = False Then
                         saveFileDialog1 = New SaveFileDialog()
-                        Dim strFileResolution As String = Mid(Me.txtDataToEncode.Text, 1, 60)
+                        Dim strFileData As String = Mid(Me.txtDataToEncode.Text, 1, 60)
                         ' Each data line replaces saveFileDialog1. After a batch,
                         ' LastSaveExtension holds a new dialog's default FilterIndex of 1, not the
                         ' user's last choice.
@@ -657,18 +656,18 @@ Partial Public Class CommonImpementation
                         ' Images are written next to the batch file and numbered in line order.
                         ' For example, the third data line "Lot 7/A" at 300 DPI with PNG selected
                         ' becomes 3-Lot7A-300DPI.png.
-                        Barcode.SaveImageAs(strFolder & "\" & FileNum & "-" & Me.filterData(strFileResolution) & "-" & Format(CDbl(Barcode.ResolutionCustomDPI), "###") & "DPI" & ImageExtension, ImageFormat)
+                        Barcode.SaveImageAs(strFolder & "\" & FileNum & "-" & Me.filterData(strFileData) & "-" & Format(CDbl(Barcode.ResolutionCustomDPI), "###") & "DPI" & ImageExtension, ImageFormat)
 
                         LastSaveExtension = saveFileDialog1.FilterIndex
                         ' Increment file number
                         FileNum = FileNum + 1
-                        strFileResolution = ""
+                        strFileData = ""
                     Else
                         ' The format is the text after the first colon, trimmed and upper-cased,
                         ' so "image: png" selects PNG.
-                        EncoderVersion = Trim(strLine.Substring(strLine.IndexOf(":") + 1).ToUpper)
+                        ImageType = Trim(strLine.Substring(strLine.IndexOf(":") + 1).ToUpper)
                         blnCurrentImage = True
-                        Select Case EncoderVersion
+                        Select Case ImageType
                             Case "JPEG"
                                 ImageFormat = Drawing.Imaging.ImageFormat.Jpeg
                             Case "GIF"
@@ -700,9 +699,9 @@ Partial Public Class CommonImpementation
                         ' The one-bit flag stays on the barcode between lines, so every directive
                         ' other than 1BMP clears it. The extension is the lower-cased format name,
                         ' giving ".jpeg" and ".tiff" rather than ".jpg" and ".tif".
-                        If EncoderVersion <> "1BMP" And blnCurrentImage = True Then
+                        If ImageType <> "1BMP" And blnCurrentImage = True Then
                             Barcode.OneBitPerPixelImage = False
-                            ImageExtension = "." + EncoderVersion.ToLower
+                            ImageExtension = "." + ImageType.ToLower
                         End If
                     End If
 
@@ -751,7 +750,7 @@ Partial Public Class CommonImpementation
         ' "LOADVALUES+settings.xml+data+output.ext", and a plain "data [output.ext]".
         mySplit = strCommand.Split(sep.ToCharArray(), 4)
 
-        Dim strDataType As String, strWork As String, strImageType As String, strData As String, CommandData() As String
+        Dim strDataType As String, strWork As String, strImageType As String, strOutputFile As String, CommandData() As String
         strDataType = mySplit(0).ToUpper
 
         If strCommand <> "" Then
@@ -782,9 +781,9 @@ Partial Public Class CommonImpementation
                             ' The output name must contain a "." or the index fails, and the error
                             ' lands in the data-required message below. For example, "code.png"
                             ' gives "PNG".
-                            strData = CStr(mySplit(3).Split(sep.ToCharArray(), 2)(1)).ToUpper
+                            strImageType = CStr(mySplit(3).Split(sep.ToCharArray(), 2)(1)).ToUpper
                             Try
-                                Select Case strData.ToString
+                                Select Case strImageType.ToString
                                     Case "JPEG"
                                         Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Jpeg)
                                     Case "GIF"
@@ -837,45 +836,45 @@ Partial Public Class CommonImpementation
                         End If
 
                         strImageType = subItems(subItems.Length - 1).ToUpper
-                        strData = CommandData(intSpltNum)
+                        strOutputFile = CommandData(intSpltNum)
                     Else
                         Dim intSpltNum As Integer = 0
                         strImageType = "JPEG"
                         ' With no output name, the image goes to the current directory as a JPEG
                         ' named after the data. For example, "ABC123" is written as ABC123.jpeg.
-                        strData = Environment.CurrentDirectory & "\" & CommandData(intSpltNum) & ".jpeg"
+                        strOutputFile = Environment.CurrentDirectory & "\" & CommandData(intSpltNum) & ".jpeg"
 
                     End If
 
                     Try
                         Select Case strImageType
                             Case "JPEG"
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Jpeg)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Jpeg)
                             Case "GIF"
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Gif)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Gif)
                             Case "BMP"
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Bmp)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Bmp)
                             Case "PNG"
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Png)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Png)
                             Case "WMF"
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Wmf)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Wmf)
                             Case "EMF"
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Emf)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Emf)
                             Case "TIFF"
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Tiff)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Tiff)
                             Case "1BMP"
                                 Barcode.OneBitPerPixelImage = True
                                 ' "1BMP" asks for a one-bit BMP. The last "1" in the path is
                                 ' removed, so "code.1bmp" is written as "code.bmp".
-                                Barcode.SaveImageAs((strData.Remove(strData.LastIndexOf("1"), 1)), Drawing.Imaging.ImageFormat.Bmp)
+                                Barcode.SaveImageAs((strOutputFile.Remove(strOutputFile.LastIndexOf("1"), 1)), Drawing.Imaging.ImageFormat.Bmp)
                                 Barcode.OneBitPerPixelImage = False
                             Case Else
-                                Barcode.SaveImageAs(strData, Drawing.Imaging.ImageFormat.Jpeg)
+                                Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Jpeg)
                         End Select
                     Catch
                         ' If the save throws, it is retried once as JPEG with ".jpeg" appended to
                         ' the given name.
-                        Barcode.SaveImageAs(strData & ".jpeg", Drawing.Imaging.ImageFormat.Jpeg)
+                        Barcode.SaveImageAs(strOutputFile & ".jpeg", Drawing.Imaging.ImageFormat.Jpeg)
                     End Try
                 End If
 
@@ -1255,7 +1254,7 @@ Partial Public Class CommonImpementation
         Dim sKey As String
         Dim sName As String
         Dim i As Integer
-        Dim setFont As Double
+        Dim FontSize As Double
         Dim WesternLang As Boolean
 
         regKey = Registry.CurrentUser.OpenSubKey("Software", True)
@@ -1493,14 +1492,14 @@ Partial Public Class CommonImpementation
 
         sName = regKey.GetValue("CaptionFontNameAbove", Barcode.CaptionFontAbove.Name)
         sKey = regKey.GetValue("CaptionFontSizeAbove", Barcode.CaptionFontAbove.Size)
-        setFont = Convert.ToDouble(sKey)
-        Barcode.CaptionFontAbove = New System.Drawing.Font(sName, CType(setFont, Single))
+        FontSize = Convert.ToDouble(sKey)
+        Barcode.CaptionFontAbove = New System.Drawing.Font(sName, CType(FontSize, Single))
         ToolTip1.SetToolTip(Me.cmdCaptionFont, "Sets the font of the top caption. Currently font is " & Barcode.CaptionFontAbove.Name & ", " & Barcode.CaptionFontAbove.Size)
 
         sName = regKey.GetValue("CaptionFontNameBelow", Barcode.CaptionFontBelow.Name)
         sKey = regKey.GetValue("CaptionFontSizeBelow", Barcode.CaptionFontBelow.Size)
-        setFont = Convert.ToDouble(sKey)
-        Barcode.CaptionFontBelow = New System.Drawing.Font(sName, CType(setFont, Single))
+        FontSize = Convert.ToDouble(sKey)
+        Barcode.CaptionFontBelow = New System.Drawing.Font(sName, CType(FontSize, Single))
         ToolTip1.SetToolTip(Me.cmdSetBottomCaptionFont, "Sets the font of the bottom caption. Currently font is " & Barcode.CaptionFontBelow.Name & ", " & Barcode.CaptionFontBelow.Size)
 
         ' The window size and position saved at the last close are restored.

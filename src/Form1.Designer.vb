@@ -122,7 +122,7 @@ Partial Class Form1
 	Friend WithEvents Label39 As System.Windows.Forms.Label
 	Friend WithEvents lblTextCm As System.Windows.Forms.Label
 	Friend WithEvents lblEmailCm As System.Windows.Forms.Label
-	Friend WithEvents lblWorNumberCm As System.Windows.Forms.Label
+	Friend WithEvents lblWorkNumberCm As System.Windows.Forms.Label
 	Friend WithEvents lblURLCm As System.Windows.Forms.Label
 	Friend WithEvents lblPosition As System.Windows.Forms.Label
 	Friend WithEvents lblLastName As System.Windows.Forms.Label
@@ -210,7 +210,7 @@ Partial Class Form1
 		Me.lblEmailCm = New System.Windows.Forms.Label()
 		Me.tbEmailCm = New System.Windows.Forms.TextBox()
 		Me.tbWorkNumberCm = New System.Windows.Forms.TextBox()
-		Me.lblWorNumberCm = New System.Windows.Forms.Label()
+		Me.lblWorkNumberCm = New System.Windows.Forms.Label()
 		Me.lblURLCm = New System.Windows.Forms.Label()
 		Me.tbWebsiteCm = New System.Windows.Forms.TextBox()
 		Me.tabImageProps = New System.Windows.Forms.TabPage()
@@ -887,7 +887,7 @@ Partial Class Form1
 		Me.GroupBox8.Controls.Add(Me.lblEmailCm)
 		Me.GroupBox8.Controls.Add(Me.tbEmailCm)
 		Me.GroupBox8.Controls.Add(Me.tbWorkNumberCm)
-		Me.GroupBox8.Controls.Add(Me.lblWorNumberCm)
+		Me.GroupBox8.Controls.Add(Me.lblWorkNumberCm)
 		Me.GroupBox8.Controls.Add(Me.lblURLCm)
 		Me.GroupBox8.Controls.Add(Me.tbWebsiteCm)
 		Me.GroupBox8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
@@ -949,17 +949,17 @@ Partial Class Form1
 		Me.tbWorkNumberCm.Size = New System.Drawing.Size(168, 22)
 		Me.tbWorkNumberCm.TabIndex = 0
 		'
-		'lblWorNumberCm
+		'lblWorkNumberCm
 		'
-		Me.lblWorNumberCm.AutoSize = True
-		Me.lblWorNumberCm.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-		Me.lblWorNumberCm.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-		Me.lblWorNumberCm.Location = New System.Drawing.Point(16, 45)
-		Me.lblWorNumberCm.Name = "lblWorNumberCm"
-		Me.lblWorNumberCm.Size = New System.Drawing.Size(91, 15)
-		Me.lblWorNumberCm.TabIndex = 11
-		Me.lblWorNumberCm.Text = "Phone Number"
-		Me.lblWorNumberCm.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+		Me.lblWorkNumberCm.AutoSize = True
+		Me.lblWorkNumberCm.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+		Me.lblWorkNumberCm.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+		Me.lblWorkNumberCm.Location = New System.Drawing.Point(16, 45)
+		Me.lblWorkNumberCm.Name = "lblWorkNumberCm"
+		Me.lblWorkNumberCm.Size = New System.Drawing.Size(91, 15)
+		Me.lblWorkNumberCm.TabIndex = 11
+		Me.lblWorkNumberCm.Text = "Phone Number"
+		Me.lblWorkNumberCm.TextAlign = System.Drawing.ContentAlignment.BottomCenter
 		'
 		'lblURLCm
 		'

@@ -244,7 +244,7 @@ Public Class QRCodeSpecific
                     sTemp = sTemp & Trim(Me.tbFirstName.Text) & ";" 'First Name;
                 End If
                 If Not Me.tbCompany.Text = "" Then sTemp = sTemp & PrefixCompany & Trim(Me.tbCompany.Text) & ";" 'ORG:Company;
-                If Not Me.tbPosition.Text = "" Then sTemp = sTemp & PrefixPosition & Trim(Me.tbPosition.Text) & ";" 'TITLE:Job Title;
+                If Not Me.tbPosition.Text = "" Then sTemp = sTemp & PrefixPosition & Trim(Me.tbPosition.Text) & ";" 'NOTE:Job Title;
                 If Not Me.tbWorkNumber.Text = "" Then sTemp = sTemp & PrefixPhone & Trim(Me.tbWorkNumber.Text) & ";" 'TEL:Work Phone Number
                 If Not Me.tbEmail.Text = "" Then sTemp = sTemp & PrefixEmail & Trim(Me.tbEmail.Text) & ";" 'EMAIL[;WORK]:Emailaddress(space for carkiage return, and then next line could be work)
                 If Not Me.tbWebsite.Text = "" Then
