@@ -131,15 +131,12 @@ Partial Public Class CommonImpementation
             ' current DPI.
             ClipboardHelperFunctions.PutEnhMetafileOnClipboard(Me.Handle, CType(Barcode.IndependentEMF.Clone, System.Drawing.Imaging.Metafile))
             PicBox.Invalidate()
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         ElseIf optBitmap.Checked = True Then
             Dim obj As New System.Windows.Forms.DataObject
 
-            MyBitmap = Barcode.BMPPicture
             obj.SetData(DataFormats.Bitmap, Barcode.BMPPicture)
             System.Windows.Forms.Clipboard.SetDataObject(obj)
-            MyBitmap = Nothing
-            obj = Nothing
         End If
     End Sub
 
@@ -154,7 +151,7 @@ Partial Public Class CommonImpementation
             ' cm. "#.###" drops the leading zero, which Val still reads.
             If Val(txtXCM.Text) > 0 Then
                 Dim dblVal As Double = Val(txtXCM.Text) / 1000
-                txtXCM.Text = ConvertInchestoCM((Format(dblVal, "#.###").ToString()))
+                txtXCM.Text = ConvertInchestoCM(Format(dblVal, "#.###"))
             End If
             ' A zero or non-numeric value is left as it is.
             If Val(txtTopMargin.Text) > 0 Then
@@ -184,7 +181,7 @@ Partial Public Class CommonImpementation
                 ' For example, ".025" cm becomes ".01" in, which becomes 10.
                 dblVal = Val(ValInches * 1000)
                 dblVal = Math.Round(dblVal, 2)
-                txtXCM.Text = (Format(dblVal, "#.###").ToString())
+                txtXCM.Text = Format(dblVal, "#.###")
             End If
             If Val(txtTopMargin.Text) > 0 Then
                 txtTopMargin.Text = Math.Round(Convert.ToDouble(ConvertCMtoInches(txtTopMargin.Text)), 3).ToString
@@ -208,7 +205,7 @@ Partial Public Class CommonImpementation
         Barcode.BackColor = ColorDialog1.Color
         lblBackgroundColor.ForeColor = Barcode.BackColor
         lblBackgroundColor.BackColor = Barcode.BackColor
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
     End Sub
 
     Private Sub cmdCaptionFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCaptionFont.Click
@@ -218,7 +215,7 @@ Partial Public Class CommonImpementation
         FontDialog1.ShowDialog()
         Barcode.CaptionFontAbove = FontDialog1.Font
         ToolTip1.SetToolTip(Me.cmdCaptionFont, "Sets the font of the top caption. Currently font is " & Barcode.CaptionFontAbove.Name & ", " & Barcode.CaptionFontAbove.Size)
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
     End Sub
 
     Private Sub cmdLowerColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLowerColor.Click
@@ -227,7 +224,7 @@ Partial Public Class CommonImpementation
         Barcode.CaptionBottomColor = ColorDialog1.Color
         lblBottomCaptionColor.ForeColor = Barcode.CaptionBottomColor
         lblBottomCaptionColor.BackColor = Barcode.CaptionBottomColor
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
     End Sub
 
     Private Sub cmdSetUpperColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetUpperColor.Click
@@ -236,7 +233,7 @@ Partial Public Class CommonImpementation
         Barcode.CaptionTopColor = ColorDialog1.Color
         lblUpperCaptionColor.ForeColor = Barcode.CaptionTopColor
         lblUpperCaptionColor.BackColor = Barcode.CaptionTopColor
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
     End Sub
 
     Private Sub btnSetBarColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetBarColor.Click
@@ -245,7 +242,7 @@ Partial Public Class CommonImpementation
         Barcode.ForeColor = ColorDialog1.Color
         lblBarColor.ForeColor = Barcode.ForeColor
         lblBarColor.BackColor = Barcode.ForeColor
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
     End Sub
 
     Private Sub cmdSetBottomCaptionFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetBottomCaptionFont.Click
@@ -253,7 +250,7 @@ Partial Public Class CommonImpementation
         FontDialog1.ShowDialog()
         Barcode.CaptionFontBelow = FontDialog1.Font()
         ToolTip1.SetToolTip(Me.cmdSetBottomCaptionFont, "Sets the font of the bottom caption. Currently font is " & Barcode.CaptionFontBelow.Name & ", " & Barcode.CaptionFontBelow.Size)
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click, mnuHelpFile.Click
@@ -342,7 +339,7 @@ Partial Public Class CommonImpementation
             ElseIf Val(txtBottomSpace.Text) = 0 Then
                 Barcode.CaptionBottomSpace = "0"
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -357,7 +354,7 @@ Partial Public Class CommonImpementation
             ElseIf Val(txtUpperSpace.Text) = 0 Then
                 Barcode.CaptionTopSpace = "0"
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -372,7 +369,7 @@ Partial Public Class CommonImpementation
             ElseIf Me.cboBottomAlignment.SelectedItem.ToString = "Right" Then
                 Barcode.CaptionBottomAlignment = StringAlignment.Far
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -386,7 +383,7 @@ Partial Public Class CommonImpementation
             ElseIf Me.cboUpperAlignment.SelectedItem.ToString = "Right" Then
                 Barcode.CaptionTopAlignment = StringAlignment.Far
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -395,28 +392,28 @@ Partial Public Class CommonImpementation
             Barcode.Resolution = QRCodeBarcode.Resolutions.CustomDPI
             ' Non-numeric text gives Val 0.
             Barcode.ResolutionCustomDPI = CType(Val(txtImageDPI.Text), Single)
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
     Private Sub ApplyTilde_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyTilde.CheckedChanged
         If OnStartUp = False Then
             Barcode.ApplyTilde = Me.ApplyTilde.Checked
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
     Private Sub txtUpperCaption_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUpperCaption.TextChanged
         If OnStartUp = False Then
-            Barcode.CaptionAbove = (txtUpperCaption.Text)
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            Barcode.CaptionAbove = txtUpperCaption.Text
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
     Private Sub txtBottomCaption_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBottomCaption.TextChanged
         If OnStartUp = False Then
-            Barcode.CaptionBelow = (txtBottomCaption.Text)
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            Barcode.CaptionBelow = txtBottomCaption.Text
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -435,7 +432,7 @@ Partial Public Class CommonImpementation
             If Me.cboRotation.SelectedItem.ToString = "270 Degrees" Then
                 Barcode.RotationAngle = QRCodeBarcode.RotationAngles.Two_Hundred_Seventy_Degrees
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -452,7 +449,7 @@ Partial Public Class CommonImpementation
             ElseIf Val(txtLeftMargin.Text) = 0 Then
                 Barcode.LeftMarginCM = "0"
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -467,7 +464,7 @@ Partial Public Class CommonImpementation
             ElseIf Val(txtTopMargin.Text) = 0 Then
                 Barcode.TopMarginCM = "0"
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -485,9 +482,9 @@ Partial Public Class CommonImpementation
                 ' example, 10 mils is .01 in, which is .025 cm.
                 Dim dblInchValue As Double = Val(txtXCM.Text)
                 dblInchValue = Math.Round((dblInchValue / 1000), 3)
-                Barcode.XDimensionCM = CType(Val(ConvertInchestoCM((Format(dblInchValue, "#.###")).ToString())), Single)
+                Barcode.XDimensionCM = CType(Val(ConvertInchestoCM(Format(dblInchValue, "#.###"))), Single)
             End If
-            PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+            PicBox.Image = Me.getImage()
         End If
     End Sub
 
@@ -532,12 +529,8 @@ Partial Public Class CommonImpementation
     ''' "1". A zero result formats as an empty string.
     ''' </summary>
     Protected Function ConvertCMtoInches(ByVal inputCM As String) As String
-        Dim outputIN As Double
-        Dim f As Double
         Try
-            outputIN = Val(inputCM)
-            f = outputIN / 2.54
-            Return Format(f, "#.###").ToString()
+            Return Format(Val(inputCM) / 2.54, "#.###")
         Catch
             Return inputCM
         End Try
@@ -547,22 +540,17 @@ Partial Public Class CommonImpementation
     ''' The same formatting rules apply. For example, "1" gives "2.54" and ".01" gives ".025".
     ''' </summary>
     Protected Function ConvertInchestoCM(ByVal inputIN As String) As String
-        Dim outputCM As Double
-        Dim f As Double
         Try
-            outputCM = Val(inputIN)
-            f = outputCM * 2.54
-            Return Format(f, "#.###").ToString()
+            Return Format(Val(inputIN) * 2.54, "#.###")
         Catch
             Return inputIN
         End Try
     End Function
 
     ''' <summary>
-    ''' This is the resolution-independent metafile used for the preview. The return type is Object,
-    ''' so callers cast it.
+    ''' This is the resolution-independent metafile used for the preview.
     ''' </summary>
-    Protected Function getImage()
+    Protected Function getImage() As Image
         Return Barcode.IndependentEMF
     End Function
 
@@ -575,7 +563,7 @@ Partial Public Class CommonImpementation
         Dim strFolder As String = ""
 
         Dim FileNum As Integer
-        Dim objReader As StreamReader
+        Dim objReader As StreamReader = Nothing
         Dim strLine As String
         Dim strLine2 As String
         Dim blnFound As Boolean
@@ -591,7 +579,6 @@ Partial Public Class CommonImpementation
             ' CMDAPP is 1 only for command-line runs. It makes the load and save routines skip
             ' their file dialogs.
             If CMDAPP = 1 Then
-                strWork = ""
                 strWork = NameFile
                 Me.Visible = False
             Else
@@ -659,9 +646,7 @@ Partial Public Class CommonImpementation
                         Barcode.SaveImageAs(strFolder & "\" & FileNum & "-" & Me.filterData(strFileData) & "-" & Format(CDbl(Barcode.ResolutionCustomDPI), "###") & "DPI" & ImageExtension, ImageFormat)
 
                         LastSaveExtension = saveFileDialog1.FilterIndex
-                        ' Increment file number
                         FileNum = FileNum + 1
-                        strFileData = ""
                     Else
                         ' The format is the text after the first colon, trimmed and upper-cased,
                         ' so "image: png" selects PNG.
@@ -781,32 +766,32 @@ Partial Public Class CommonImpementation
                             ' The output name must contain a "." or the index fails, and the error
                             ' lands in the data-required message below. For example, "code.png"
                             ' gives "PNG".
-                            strImageType = CStr(mySplit(3).Split(sep.ToCharArray(), 2)(1)).ToUpper
+                            strImageType = mySplit(3).Split(sep.ToCharArray(), 2)(1).ToUpper
                             Try
-                                Select Case strImageType.ToString
+                                Select Case strImageType
                                     Case "JPEG"
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Jpeg)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Jpeg)
                                     Case "GIF"
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Gif)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Gif)
                                     Case "BMP"
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Bmp)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Bmp)
                                     Case "PNG"
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Png)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Png)
                                     Case "WMF"
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Wmf)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Wmf)
                                     Case "EMF"
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Emf)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Emf)
                                     Case "TIFF"
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Tiff)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Tiff)
                                     Case "1BMP"
                                         Barcode.OneBitPerPixelImage = True
                                         ' The last "1" in the name is removed, so "code.1bmp" is
                                         ' saved as "code.bmp". The one-bit flag is turned on only
                                         ' for this save.
-                                        Barcode.SaveImageAs((mySplit(3).Remove(mySplit(3).LastIndexOf("1"), 1)), Drawing.Imaging.ImageFormat.Bmp)
+                                        Barcode.SaveImageAs(mySplit(3).Remove(mySplit(3).LastIndexOf("1"), 1), Drawing.Imaging.ImageFormat.Bmp)
                                         Barcode.OneBitPerPixelImage = False
                                     Case Else
-                                        Barcode.SaveImageAs((mySplit(3)), Drawing.Imaging.ImageFormat.Jpeg)
+                                        Barcode.SaveImageAs(mySplit(3), Drawing.Imaging.ImageFormat.Jpeg)
                                 End Select
                             Catch
                                 Barcode.SaveImageAs(mySplit(3) & ".jpeg", Drawing.Imaging.ImageFormat.Jpeg)
@@ -824,25 +809,23 @@ Partial Public Class CommonImpementation
 
                     If CommandData.Length > 1 Then
                         Dim subItems() As String
-                        Dim intSpltNum As Integer = 1
                         ' When the output name starts with ".", the type is taken from the last
                         ' dot-separated piece, so ".png" gives "PNG". Otherwise the type is
                         ' everything after the first ".", so "my.file.png" gives "FILE.PNG", which
                         ' falls to the JPEG case.
-                        If CommandData(intSpltNum).Substring(0, 1) <> "." Then
-                            subItems = CommandData(intSpltNum).Split(sep.ToCharArray(), 2)
+                        If CommandData(1).Substring(0, 1) <> "." Then
+                            subItems = CommandData(1).Split(sep.ToCharArray(), 2)
                         Else
-                            subItems = CommandData(intSpltNum).Split(sep.ToCharArray())
+                            subItems = CommandData(1).Split(sep.ToCharArray())
                         End If
 
                         strImageType = subItems(subItems.Length - 1).ToUpper
-                        strOutputFile = CommandData(intSpltNum)
+                        strOutputFile = CommandData(1)
                     Else
-                        Dim intSpltNum As Integer = 0
                         strImageType = "JPEG"
                         ' With no output name, the image goes to the current directory as a JPEG
                         ' named after the data. For example, "ABC123" is written as ABC123.jpeg.
-                        strOutputFile = Environment.CurrentDirectory & "\" & CommandData(intSpltNum) & ".jpeg"
+                        strOutputFile = Environment.CurrentDirectory & "\" & CommandData(0) & ".jpeg"
 
                     End If
 
@@ -866,7 +849,7 @@ Partial Public Class CommonImpementation
                                 Barcode.OneBitPerPixelImage = True
                                 ' "1BMP" asks for a one-bit BMP. The last "1" in the path is
                                 ' removed, so "code.1bmp" is written as "code.bmp".
-                                Barcode.SaveImageAs((strOutputFile.Remove(strOutputFile.LastIndexOf("1"), 1)), Drawing.Imaging.ImageFormat.Bmp)
+                                Barcode.SaveImageAs(strOutputFile.Remove(strOutputFile.LastIndexOf("1"), 1), Drawing.Imaging.ImageFormat.Bmp)
                                 Barcode.OneBitPerPixelImage = False
                             Case Else
                                 Barcode.SaveImageAs(strOutputFile, Drawing.Imaging.ImageFormat.Jpeg)
@@ -912,7 +895,6 @@ Partial Public Class CommonImpementation
 
         Try
             If CMDAPP = 1 Then
-                strWork = ""
                 strWork = NameFile
             Else
                 With OpenFileDialog1
@@ -960,13 +942,13 @@ Partial Public Class CommonImpementation
                         Case "CaptionBelow"
                             Me.txtBottomCaption.Text = xmlReader.ReadElementString("CaptionBelow")
                         Case "CaptionBottomAlignment"
-                            Me.cboBottomAlignment.SelectedItem = CType(xmlReader.ReadElementString("CaptionBottomAlignment"), Object)
+                            Me.cboBottomAlignment.SelectedItem = xmlReader.ReadElementString("CaptionBottomAlignment")
                         Case "CaptionBottomColor"
                             Barcode.CaptionBottomColor = Color.FromArgb(CInt(xmlReader.ReadElementString("CaptionBottomColor")))
                         Case "CaptionBottomSpace"
                             txtBottomSpace.Text = xmlReader.ReadElementString("CaptionBottomSpace")
                         Case "CaptionTopAlignment"
-                            Me.cboUpperAlignment.SelectedItem = CType(xmlReader.ReadElementString("CaptionTopAlignment"), Object)
+                            Me.cboUpperAlignment.SelectedItem = xmlReader.ReadElementString("CaptionTopAlignment")
                         Case "CaptionTopColor"
                             Barcode.CaptionTopColor = Color.FromArgb(CInt(xmlReader.ReadElementString("CaptionTopColor")))
                         Case "CaptionTopSpace"
@@ -982,7 +964,7 @@ Partial Public Class CommonImpementation
                         Case "LastSaveExtension"
                             LastSaveExtension = xmlReader.ReadElementString("LastSaveExtension")
                         Case "Orientation"
-                            Me.cboRotation.SelectedItem = CType(xmlReader.ReadElementString("Orientation"), Object)
+                            Me.cboRotation.SelectedItem = xmlReader.ReadElementString("Orientation")
                         Case "SetUnitInches"
                             Me.mnuSetToInches.Checked = xmlReader.ReadElementString("SetUnitInches")
                         Case "SetUnitMetric"
@@ -1010,11 +992,11 @@ Partial Public Class CommonImpementation
                                 optIndMF.Checked = True
                             End If
                         Case "EncodingMode"
-                            Me.cboEncodingMode.SelectedItem = CType(xmlReader.ReadElementString("EncodingMode"), Object)
+                            Me.cboEncodingMode.SelectedItem = xmlReader.ReadElementString("EncodingMode")
                         Case "ErrorCorrectionLevel"
-                            Me.cboErrorCorrectionLevel.SelectedItem = CType(xmlReader.ReadElementString("ErrorCorrectionLevel"), Object)
+                            Me.cboErrorCorrectionLevel.SelectedItem = xmlReader.ReadElementString("ErrorCorrectionLevel")
                         Case "Version"
-                            Me.cboVersions.SelectedItem = CType(xmlReader.ReadElementString("Version"), Object)
+                            Me.cboVersions.SelectedItem = xmlReader.ReadElementString("Version")
 
                         Case "VCARDWorkNumber"
                             strData(1) = xmlReader.ReadElementString("VCARDWorkNumber")
@@ -1074,20 +1056,15 @@ Partial Public Class CommonImpementation
         ' The colour labels are resynced with the barcode even when no file was chosen.
         lblBackgroundColor.BackColor = Barcode.BackColor
         lblBackgroundColor.ForeColor = Barcode.BackColor
-        Barcode.BackColor = lblBackgroundColor.BackColor
-        Barcode.BackColor = Barcode.BackColor
 
         lblBarColor.ForeColor = Barcode.ForeColor
         lblBarColor.BackColor = Barcode.ForeColor
-        Barcode.ForeColor = lblBarColor.ForeColor
 
         lblUpperCaptionColor.ForeColor = Barcode.CaptionTopColor
         lblUpperCaptionColor.BackColor = Barcode.CaptionTopColor
-        Barcode.CaptionTopColor = lblUpperCaptionColor.BackColor
 
         lblBottomCaptionColor.ForeColor = Barcode.CaptionBottomColor
         lblBottomCaptionColor.BackColor = Barcode.CaptionBottomColor
-        Barcode.CaptionBottomColor = lblBottomCaptionColor.ForeColor
 
         ' The margin and caption-space boxes hold values in the displayed unit, but the barcode
         ' keeps centimetres. That is why they are set again here, after the unit flags have been
@@ -1124,7 +1101,7 @@ Partial Public Class CommonImpementation
             End If
         End If
 
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
     End Sub
     Private Sub SaveXMLFile(ByVal NameFile As String, Optional ByRef VCARD As Boolean = False, Optional ByRef DTE As Boolean = False, Optional ByRef Common As Boolean = False)
         Dim strWork As String = ""
@@ -1134,12 +1111,11 @@ Partial Public Class CommonImpementation
         Try
             ' This is the shared dialog, so the XML filter stays on it. The image save handler
             ' creates a new dialog each time and does not inherit it.
-            Dim f As SaveFileDialog = saveFileDialog1
             If CMDAPP = 1 Then
                 strWork = NameFile
                 Me.Visible = False
             Else
-                With f
+                With saveFileDialog1
                     .FileName = strWork
                     If .Filter <> "XML files (*.xml)|*.xml|All files|*.*" Then
                         strWork = ""
@@ -1268,7 +1244,7 @@ Partial Public Class CommonImpementation
         ' GetValue returns the given default when a name is missing, so a first run takes the
         ' barcode's current properties.
         sKey = regKey.GetValue("DataToEncode", Barcode.DataToEncode)
-        txtDataToEncode.Text = sKey.ToString
+        txtDataToEncode.Text = sKey
 
         ' FirstTime is missing until SetRegistryValues has run once, so the culture check happens
         ' only before the first save of settings.
@@ -1313,17 +1289,17 @@ Partial Public Class CommonImpementation
             sKey = (Val(sKey) * 1000).ToString()
             valInInches = Val(sKey)
             valInInches = Math.Round((valInInches / 1000), 3)
-            Barcode.XDimensionCM = CType(Val(Me.ConvertInchestoCM((Format(valInInches, "#.###")).ToString())), Single)
+            Barcode.XDimensionCM = CType(Val(Me.ConvertInchestoCM(Format(valInInches, "#.###"))), Single)
             setRegValXDim(sKey)
             ' The margins are shown in inches rounded to three places, and the barcode is set back
             ' from that rounded value.
             sKey = Me.ConvertCMtoInches(regKey.GetValue("TopMargin", Barcode.TopMarginCM))
             valInInches = Val(sKey)
-            Barcode.TopMarginCM = CType(Val(Me.ConvertInchestoCM((Format(valInInches, "#.###")).ToString())), Single)
+            Barcode.TopMarginCM = CType(Val(Me.ConvertInchestoCM(Format(valInInches, "#.###"))), Single)
             setRegValTopMargin(sKey)
             sKey = Me.ConvertCMtoInches(regKey.GetValue("LeftMargin", Barcode.LeftMarginCM))
             valInInches = Val(sKey)
-            Barcode.LeftMarginCM = CType(Val(Me.ConvertInchestoCM((Format(valInInches, "#.###")).ToString())), Single)
+            Barcode.LeftMarginCM = CType(Val(Me.ConvertInchestoCM(Format(valInInches, "#.###"))), Single)
             setRegValLeftMargin(sKey)
         End If
 
@@ -1346,49 +1322,49 @@ Partial Public Class CommonImpementation
         Me.cboErrorCorrectionLevel.SelectedIndex = i
 
         sKey = regKey.GetValue("VCARDWorkNumber", tbWorkNumber.Text)
-        tbWorkNumber.Text = sKey.ToString
+        tbWorkNumber.Text = sKey
 
         sKey = regKey.GetValue("VCARDEmail", tbEmail.Text)
-        tbEmail.Text = sKey.ToString
+        tbEmail.Text = sKey
 
         sKey = regKey.GetValue("VCARDWebsite", tbWebsite.Text)
-        tbWebsite.Text = sKey.ToString
+        tbWebsite.Text = sKey
 
         sKey = regKey.GetValue("VCARDFirstName", tbFirstName.Text)
-        tbFirstName.Text = sKey.ToString
+        tbFirstName.Text = sKey
 
         sKey = regKey.GetValue("VCARDLastName", tbLastName.Text)
-        tbLastName.Text = sKey.ToString
+        tbLastName.Text = sKey
 
         sKey = regKey.GetValue("VCARDCompany", tbCompany.Text)
-        tbCompany.Text = sKey.ToString
+        tbCompany.Text = sKey
 
         sKey = regKey.GetValue("VCARDPosition", tbPosition.Text)
-        tbPosition.Text = sKey.ToString
+        tbPosition.Text = sKey
 
         sKey = regKey.GetValue("VCARDAddress", tbAddress.Text)
-        tbAddress.Text = sKey.ToString
+        tbAddress.Text = sKey
 
         sKey = regKey.GetValue("VCARDCity", tbCity.Text)
-        tbCity.Text = sKey.ToString
+        tbCity.Text = sKey
 
         sKey = regKey.GetValue("VCARDState", tbState.Text)
-        tbState.Text = sKey.ToString
+        tbState.Text = sKey
 
         sKey = regKey.GetValue("VCARDZip", tbZip.Text)
-        tbZip.Text = sKey.ToString
+        tbZip.Text = sKey
 
         sKey = regKey.GetValue("CmWorkNumber", tbWorkNumberCm.Text)
-        tbWorkNumberCm.Text = sKey.ToString
+        tbWorkNumberCm.Text = sKey
 
         sKey = regKey.GetValue("CmEmail", tbEmailCm.Text)
-        tbEmailCm.Text = sKey.ToString
+        tbEmailCm.Text = sKey
 
         sKey = regKey.GetValue("CmText", tbTextCm.Text)
-        tbTextCm.Text = sKey.ToString
+        tbTextCm.Text = sKey
 
         sKey = regKey.GetValue("CmWebsite", tbWebsiteCm.Text)
-        tbWebsiteCm.Text = sKey.ToString
+        tbWebsiteCm.Text = sKey
 
         sKey = regKey.GetValue("ApplyTilde", Barcode.ApplyTilde.ToString())
         If sKey.Equals("True") Then
@@ -1444,7 +1420,7 @@ Partial Public Class CommonImpementation
             sKey = Me.ConvertCMtoInches(regKey.GetValue("CaptionTopSpace", Barcode.CaptionTopSpace))
             Dim valInInches As Double
             valInInches = Val(sKey)
-            Barcode.CaptionTopSpace = CType(Val(ConvertInchestoCM((Format(valInInches, "#.###")).ToString())), Single)
+            Barcode.CaptionTopSpace = CType(Val(ConvertInchestoCM(Format(valInInches, "#.###"))), Single)
         End If
         txtUpperSpace.Text = sKey
 
@@ -1456,7 +1432,7 @@ Partial Public Class CommonImpementation
             sKey = Me.ConvertCMtoInches(regKey.GetValue("CaptionBottomSpace", Barcode.CaptionBottomSpace))
             Dim valInInches As Double
             valInInches = Val(sKey)
-            Barcode.CaptionBottomSpace = CType(Val(ConvertInchestoCM((Format(valInInches, "#.###")).ToString())), Single)
+            Barcode.CaptionBottomSpace = CType(Val(ConvertInchestoCM(Format(valInInches, "#.###"))), Single)
 
         End If
         txtBottomSpace.Text = sKey
@@ -1515,7 +1491,7 @@ Partial Public Class CommonImpementation
         sKey = regKey.GetValue("SelectedTab", TabControl1.SelectedIndex)
         TabControl1.SelectedIndex = CInt(sKey)
 
-        PicBox.Image = CType(Me.getImage, System.Drawing.Image)
+        PicBox.Image = Me.getImage()
 
         regKey.Close()
 
@@ -1573,7 +1549,7 @@ Partial Public Class CommonImpementation
         regKey = Registry.CurrentUser.OpenSubKey(CompleteSubKey, True)
         regKey.SetValue("DataToEncode", Barcode.DataToEncode)
 
-        regKey.SetValue("ApplyTilde", (Barcode.ApplyTilde).ToString)
+        regKey.SetValue("ApplyTilde", Barcode.ApplyTilde.ToString)
 
         ' The resolution is saved from the text box, not read back from the barcode.
         regKey.SetValue("ImageResolution", Me.txtImageDPI.Text)
@@ -1605,9 +1581,9 @@ Partial Public Class CommonImpementation
         regKey.SetValue("CmText", tbTextCm.Text)
         regKey.SetValue("CmWebsite", tbWebsiteCm.Text)
 
-        regKey.SetValue("EncodingMode", Me.cboEncodingMode.Text.ToString())
-        regKey.SetValue("Version", Me.cboVersions.Text.ToString())
-        regKey.SetValue("ErrorCorrection", Me.cboErrorCorrectionLevel.Text.ToString())
+        regKey.SetValue("EncodingMode", Me.cboEncodingMode.Text)
+        regKey.SetValue("Version", Me.cboVersions.Text)
+        regKey.SetValue("ErrorCorrection", Me.cboErrorCorrectionLevel.Text)
         If mnuSetToInches.Checked = True Then
             regKey.SetValue("UnitsOfMeasurement", "Inches")
         Else
@@ -1620,8 +1596,8 @@ Partial Public Class CommonImpementation
             regKey.SetValue("ImageToUse", "Bitmap")
         End If
 
-        regKey.SetValue("CaptionAbove", Barcode.CaptionAbove.ToString())
-        regKey.SetValue("CaptionBelow", Barcode.CaptionBelow.ToString())
+        regKey.SetValue("CaptionAbove", Barcode.CaptionAbove)
+        regKey.SetValue("CaptionBelow", Barcode.CaptionBelow)
 
         regKey.SetValue("CaptionTopSpace", Barcode.CaptionTopSpace)
         regKey.SetValue("CaptionBottomSpace", Barcode.CaptionBottomSpace)
