@@ -108,7 +108,17 @@ Namespace IDAutomation.Windows.Forms.QRCodeBarcode
         Public Property Resolution As Resolutions
         Public Property ResolutionCustomDPI As Single = 96
         Public Property ResolutionPrinterToUse As String = ""
+        ''' <summary>Default is the unturned symbol and reads back as Zero_Degrees, the name the
+        ''' program stores and maps to the rotation box.</summary>
         Public Property RotationAngle As RotationAngles
+            Get
+                Return angle
+            End Get
+            Set(value As RotationAngles)
+                angle = If(value = RotationAngles.Default, RotationAngles.Zero_Degrees, value)
+            End Set
+        End Property
+        Private angle As RotationAngles = RotationAngles.Zero_Degrees
         Public Property OneBitPerPixelImage As Boolean
         Public Property DoPaint As Boolean = True
         Public Property FitControlToBarcode As Boolean = True

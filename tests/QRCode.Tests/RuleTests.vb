@@ -118,10 +118,10 @@ Public Class RuleTests
             form.Close()
         End Using
         Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(SettingsKey)
-            Assert.Equal("Inches|0.025|2.54|-16777088|3", String.Join("|", key.GetValue("UnitsOfMeasurement"), key.GetValue("XDimension"), key.GetValue("LeftMargin"), key.GetValue("BarColor"), key.GetValue("SelectedTab")))
+            Assert.Equal("Inches|0.025|2.54|-16777088|3|Zero_Degrees", String.Join("|", key.GetValue("UnitsOfMeasurement"), key.GetValue("XDimension"), key.GetValue("LeftMargin"), key.GetValue("BarColor"), key.GetValue("SelectedTab"), key.GetValue("Orientation")))
         End Using
         Using form As QRCodeSpecific = OpenWindow(keepSettings:=True)
-            Assert.Equal("10|1|X Dim (MILS)", String.Join("|", form.txtXCM.Text, form.txtLeftMargin.Text, form.lblXDim.Text))
+            Assert.Equal("10|1|X Dim (MILS)|0 Degrees", String.Join("|", form.txtXCM.Text, form.txtLeftMargin.Text, form.lblXDim.Text, form.cboRotation.Text))
             Assert.Equal(Color.FromArgb(255, 0, 0, 128), form.Barcode.ForeColor)
             Assert.Same(form.tabImageProps, form.TabControl1.SelectedTab)
         End Using
